@@ -1,0 +1,6 @@
+Public Module modEnums
+    Public Enum Validation
+        Passed
+        Failed
+    End Enum
+End Module
