@@ -290,9 +290,9 @@ Public Class cEortiKiniti : Inherits cEortesBase
 
         ' Easter is computed once per calendar for the requested year, before the loop, so
         ' each row only adds its ApoPasxa offset.
-        EasterOrthCommon = Calendars.EasterMallen(dt.Year, cCalendars.Calendar.OrthodoxCommon)
-        EasterCath = Calendars.EasterMallen(dt.Year, cCalendars.Calendar.Catholic)
-        EasterOrthMallen = Calendars.EasterMallen(dt.Year, cCalendars.Calendar.OrthodoxMallen)
+        EasterOrthCommon = Calendars.EasterMallen(dt.Year, cCalendars.Calendar.Julian)
+        EasterCath = Calendars.EasterMallen(dt.Year, cCalendars.Calendar.Western)
+        EasterOrthMallen = Calendars.EasterMallen(dt.Year, cCalendars.Calendar.Orthodox)
 
         ReDim eorteshits(2)
 
@@ -302,11 +302,11 @@ Public Class cEortiKiniti : Inherits cEortesBase
             ' Each row is dated against the Easter of its own calendar. The same offset can
             ' land on different dates for different calendars in the same year.
             Select Case dbrow.Calendar
-                Case Calendar.OrthodoxCommon
+                Case Calendar.Julian
                     eortedt = EasterOrthCommon.AddDays(dbrow.ApoPasxa)
-                Case Calendar.Catholic
+                Case Calendar.Western
                     eortedt = EasterCath.AddDays(dbrow.ApoPasxa)
-                Case Calendar.OrthodoxMallen
+                Case Calendar.Orthodox
                     eortedt = EasterOrthMallen.AddDays(dbrow.ApoPasxa)
             End Select
 
@@ -361,9 +361,9 @@ Public Class cEortiKiniti : Inherits cEortesBase
         Dim DateFilter As String = ""
 
 
-        EasterOrthCommon = Calendars.EasterMallen(year, cCalendars.Calendar.OrthodoxCommon)
-        EasterCath = Calendars.EasterMallen(year, cCalendars.Calendar.Catholic)
-        EasterOrthMallen = Calendars.EasterMallen(year, cCalendars.Calendar.OrthodoxMallen)
+        EasterOrthCommon = Calendars.EasterMallen(year, cCalendars.Calendar.Julian)
+        EasterCath = Calendars.EasterMallen(year, cCalendars.Calendar.Western)
+        EasterOrthMallen = Calendars.EasterMallen(year, cCalendars.Calendar.Orthodox)
 
         ' Sized to the row count, because every row yields exactly one entry.
         ReDim eorteshits(DBDataset.Kinites.Rows.Count - 1)
@@ -372,11 +372,11 @@ Public Class cEortiKiniti : Inherits cEortesBase
         For Each dbrow In DBDataset.Kinites
 
             Select Case dbrow.Calendar
-                Case Calendar.OrthodoxCommon
+                Case Calendar.Julian
                     eortedt = EasterOrthCommon.AddDays(dbrow.ApoPasxa)
-                Case Calendar.Catholic
+                Case Calendar.Western
                     eortedt = EasterCath.AddDays(dbrow.ApoPasxa)
-                Case Calendar.OrthodoxMallen
+                Case Calendar.Orthodox
                     eortedt = EasterOrthMallen.AddDays(dbrow.ApoPasxa)
             End Select
 
@@ -428,18 +428,18 @@ Public Class cEortiKiniti : Inherits cEortesBase
         ' last day is still included.
         Dim MonthEnd As New Date(Year, Month, DaysMonth)
 
-        EasterOrthCommon = Calendars.EasterMallen(Year, cCalendars.Calendar.OrthodoxCommon)
-        EasterCath = Calendars.EasterMallen(Year, cCalendars.Calendar.Catholic)
-        EasterOrthMallen = Calendars.EasterMallen(Year, cCalendars.Calendar.OrthodoxMallen)
+        EasterOrthCommon = Calendars.EasterMallen(Year, cCalendars.Calendar.Julian)
+        EasterCath = Calendars.EasterMallen(Year, cCalendars.Calendar.Western)
+        EasterOrthMallen = Calendars.EasterMallen(Year, cCalendars.Calendar.Orthodox)
 
         For Each dbrow In DBDataset.Kinites
 
             Select Case dbrow.Calendar
-                Case Calendar.OrthodoxCommon
+                Case Calendar.Julian
                     eortedt = EasterOrthCommon.AddDays(dbrow.ApoPasxa)
-                Case Calendar.Catholic
+                Case Calendar.Western
                     eortedt = EasterCath.AddDays(dbrow.ApoPasxa)
-                Case Calendar.OrthodoxMallen
+                Case Calendar.Orthodox
                     eortedt = EasterOrthMallen.AddDays(dbrow.ApoPasxa)
             End Select
 

@@ -57,8 +57,9 @@ Module modMain
 
         CompleteFile = System.Reflection.Assembly.GetExecutingAssembly.Location
 
-        ' "C:\Apps\Eortes.exe" gives "C:\Apps", with no trailing backslash.
-        LastSlash = CompleteFile.LastIndexOf("\")
+        ' "C:\Apps\Eortes.exe" gives "C:\Apps" and "/opt/Apps/Eortes.exe" (Mono) "/opt/Apps", with no
+        ' trailing separator.
+        LastSlash = CompleteFile.LastIndexOfAny(New Char() {"\"c, "/"c})
         APath = CompleteFile.Substring(0, LastSlash)
 
         pubAppPath = APath
@@ -102,12 +103,12 @@ Module modMain
         ' Any Greek culture (el, el-GR, el-CY) picks Greek; every other culture gets English.
         If CultureInfo.CurrentCulture.Name.StartsWith("el") Then
             Selected = New CultureInfo("el-GR")
-            PubSettings.Languages.SetOption(cSettingsLanguages.iKey.Language, "0")
-            PubSettings.Database.SetOption(cSettingsDatabase.iKey.EortologioDatabase, "0")
+            PubSettings.Languages.SetOption(cSettingsLanguages.iKey.Active, "0")
+            PubSettings.Database.SetOption(cSettingsDatabase.iKey.Active, "0")
         Else
             Selected = New CultureInfo("en-US")
-            PubSettings.Languages.SetOption(cSettingsLanguages.iKey.Language, "1")
-            PubSettings.Database.SetOption(cSettingsDatabase.iKey.EortologioDatabase, "1")
+            PubSettings.Languages.SetOption(cSettingsLanguages.iKey.Active, "1")
+            PubSettings.Database.SetOption(cSettingsDatabase.iKey.Active, "1")
         End If
 
         ' The culture is set before frmFirstRun is created, so that form is built under the chosen
