@@ -1,7 +1,7 @@
 Public Module modPub
     '    Application-wide public objects
 
-    Public rm As Resources.ResourceManager
+    Public rm As New Resources.ResourceManager("Eortologio.Messages", GetType(modPub).Assembly)
 
     Public PubEortes As cEortesControler
     Public PubSettings As cSettingsControler

@@ -2,6 +2,7 @@
 Imports System.IO
 Imports System.Globalization
 
+Namespace Outlook
 <System.Runtime.InteropServices.ProgId("Outlook.Application")>
 Public Class Application
     Public Function CreateItem(ByVal ItemType As Integer) As Object
@@ -86,3 +87,4 @@ Public Class AppointmentItem
         Return a
     End Function
 End Class
+End Namespace
