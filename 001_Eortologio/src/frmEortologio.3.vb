@@ -265,6 +265,8 @@ Partial Public Class frmEortologio
     Private Sub frmEortologio_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         Try
             If WindowState <> FormWindowState.Minimized OrElse Not CBool(PubSettings.Options.GetOption("SYSTEM_TRAY", False.ToString)) Then Exit Sub
+            ' Mono raises Resize again while the window is shown from the tray.
+            If Not TrayIcon Is Nothing AndAlso TrayIcon.Visible Then Exit Sub
             If TrayIcon Is Nothing Then
                 TrayIcon = New NotifyIcon(components)
                 TrayIcon.Icon = Icon
@@ -281,7 +283,7 @@ Partial Public Class frmEortologio
         Try
             Show()
             WindowState = FormWindowState.Normal
-            TrayIcon.Visible = False
+            If Not TrayIcon Is Nothing Then TrayIcon.Visible = False
         Catch ex As Exception
             PubErr.ShowBadError(ex, "")
         End Try

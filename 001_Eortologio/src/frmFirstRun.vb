@@ -30,7 +30,7 @@ Public Class frmFirstRun
 
     Private Sub frmFirstRun_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
         ' Closing the dialog any other way ends the program.
-        If Selected = False Then Application.Exit()
+        If Selected = False Then Environment.Exit(0)
     End Sub
 
     Private Sub cboData_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboData.SelectedIndexChanged

@@ -142,7 +142,7 @@ Namespace Infragistics.Win.UltraWinSchedule
                     Dim r As Rectangle = Cell(i, 2 + p \ 7, wk + p Mod 7), b As Brush = SystemBrushes.WindowText
                     If mInfo.DayColors.ContainsKey(dt) Then g.FillRectangle(New SolidBrush(mInfo.DayColors(dt)), r) : b = Brushes.White
                     g.DrawString(d.ToString, Font, b, r, sf)
-                    If dt = mInfo.ActiveDate Then g.DrawRectangle(New Pen(SystemColors.Highlight, 2), Rectangle.Inflate(r, -1, -1))
+                    If dt = mInfo.ActiveDate Then g.DrawRectangle(New Pen(Color.Black, 2), Rectangle.Inflate(r, -1, -1))
                     If wk = 1 And (d = 1 Or p Mod 7 = 0) Then g.DrawString(f.Calendar.GetWeekOfYear(dt, CalendarWeekRule.FirstFourDayWeek, f.FirstDayOfWeek).ToString, Font, SystemBrushes.GrayText, Cell(i, 2 + p \ 7, 0), sf)
                 Next
             Next

@@ -146,7 +146,7 @@ Namespace Infragistics.Win.UltraWinToolbars
                     For Each t As ToolBase In tb.Tools
                         Dim s As ToolBase = If(Tools(t.Key), t)
                         Dim b As New CheckBox With {.Appearance = Appearance.Button, .AutoCheck = False, .Text = If(s.SharedProps.Caption, s.Key), .Left = x, .Tag = s}
-                        b.Width = b.PreferredSize.Width + 8
+                        b.Width = TextRenderer.MeasureText(b.Text, b.Font).Width + 16
                         AddHandler b.Click, AddressOf ButtonClick
                         a.Controls.Add(b)
                         a.Height = b.Height
