@@ -7,7 +7,7 @@ Imports DKey = Eortologio.cSettingsDatabase.iKey
 ' A temp program folder with a copy of the shipped files, wired as modMain wires it.
 Public MustInherit Class PubFiles
     Implements IDisposable
-    Private Shared Src As String = AppDomain.CurrentDomain.BaseDirectory
+    Private Shared Src As String = Path.GetDirectoryName(GetType(PubFiles).Assembly.Location)
     Private Made As New List(Of String)
     Private Dir As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
     Private OldUI As CultureInfo = Thread.CurrentThread.CurrentUICulture
