@@ -62,6 +62,11 @@ Partial Public Class frmEortologio
         Return New cCalendars().EasterMallen(iYear, cal)
     End Function
 
+    ' mDate's days from the Easter of the toolbar's calendar.
+    Private Function DaysFromEaster() As Integer
+        Return mDate.Subtract(Easter(mDate.Year, mCalendar)).Days
+    End Function
+
     ''' <summary>The movable feast of mDate under the toolbar's calendar, and mDate's days from that Easter.</summary>
     Private Sub FillKiniti()
         Dim k As cEortiKiniti = New cEortiKiniti
@@ -70,7 +75,7 @@ Partial Public Class frmEortologio
         Next
         SetBox(txtKinOnoma, k.Name)
         SetBox(txtKinParagwga, k.Paragwga)
-        txtKinPasxa.Text = mDate.Subtract(Easter(mDate.Year, mCalendar)).Days.ToString
+        txtKinPasxa.Text = DaysFromEaster().ToString
     End Sub
 
     Public Sub btnSaveEnabled(ByVal bEnabled As Boolean)
@@ -103,7 +108,7 @@ Partial Public Class frmEortologio
                 SaveEntry(.Pagosmia, txtPagOnoma)
                 SaveEntry(.Simeiwsi, txtSimSimeiwsi)
                 .Kiniti.Calendar = mCalendar
-                .Kiniti.ApoPasxa = mDate.Subtract(Easter(mDate.Year, mCalendar)).Days
+                .Kiniti.ApoPasxa = DaysFromEaster()
                 SaveEntry(.Kiniti, txtKinOnoma, txtKinParagwga)
             End With
             PaintMonthDays()
