@@ -296,6 +296,8 @@ Partial Public Class frmEortologio
 
     ' A library cannot use End: the caller's FormEvent_Close handler ends the program.
     Private Sub MenuExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuExit.Click
+        ' Hidden first: under Mono an icon still in the tray when the program ends throws in its finalizer.
+        If Not TrayIcon Is Nothing Then TrayIcon.Visible = False
         RaiseFormEvent(FormEvent_Close)
     End Sub
 
