@@ -145,13 +145,18 @@ Partial Public Class frmEortologio
     Private Sub PaintDays(ByVal m As Date, ByVal aDays() As Integer, ByVal c As Color)
         If aDays Is Nothing Then Exit Sub
         For Each d As Integer In aDays
-            If d <= Date.DaysInMonth(m.Year, m.Month) Then UltraCalendarInfo1.DayColors(m.AddDays(d - 1)) = c
+            If d <= Date.DaysInMonth(m.Year, m.Month) Then UltraCalendarLook1.GetDayLook(m.AddDays(d - 1), True).Appearance.BackColor = c
         Next
     End Sub
 
     Public Sub PaintMonthDays()
-        UltraCalendarInfo1.DayColors.Clear()
-        For Each m As Date In UltraMonthViewMulti1.VisibleMonths
+        For Each vm As Infragistics.Win.UltraWinSchedule.MonthViewMulti.VisibleMonth In UltraMonthViewMulti1.VisibleMonths
+            Dim m As New Date(vm.Month.Year.YearNumber, vm.Month.MonthNumber, 1)
+            ' A day that lost its entry loses its colour.
+            For d As Integer = 0 To Date.DaysInMonth(m.Year, m.Month) - 1
+                Dim look As Infragistics.Win.UltraWinSchedule.DayLook = UltraCalendarLook1.GetDayLook(m.AddDays(d), False)
+                If Not look Is Nothing Then look.Appearance.BackColor = Color.Empty
+            Next
             With PubEortes
                 PaintDays(m, .Onomastiki.LipsiMonthEortes(m.Month), ONOM_COLOR)
                 PaintDays(m, .Thriskeftiki.LipsiMonthEortes(m.Month), THRI_COLOR)
@@ -183,7 +188,7 @@ Partial Public Class frmEortologio
 
     ''' <summary>Makes dt the active day, brings its month into view and fills the boxes.</summary>
     Public Sub SetActiveDate(ByVal dt As Date)
-        UltraCalendarInfo1.ActiveDate = dt
+        UltraCalendarInfo1.ActiveDay = UltraCalendarInfo1.GetDay(dt, True)
     End Sub
 
     Public Sub ProgrammerInfo(ByVal bVisible As Boolean)

@@ -2,6 +2,14 @@
 Imports System.ComponentModel
 Imports System.Globalization
 
+Namespace Infragistics.Win
+
+    Public Class AppearanceBase
+        Public BackColor As Color = Color.Empty
+    End Class
+
+End Namespace
+
 Namespace Infragistics.Win.UltraWinSchedule
 
     Public Enum SelectType
@@ -16,29 +24,58 @@ Namespace Infragistics.Win.UltraWinSchedule
         End Sub
     End Class
 
-    Public Class UltraCalendarLook
+    Public Class Year
+        Public ReadOnly YearNumber As Integer
+        Public Sub New(ByVal n As Integer)
+            YearNumber = n
+        End Sub
     End Class
 
-    ''' <summary>Holds the active day and the colour of each coloured date.</summary>
+    Public Class Month
+        Public ReadOnly MonthNumber As Integer
+        Public ReadOnly Year As Year
+        Public Sub New(ByVal d As Date)
+            MonthNumber = d.Month
+            Year = New Year(d.Year)
+        End Sub
+    End Class
+
+    Public Class DayLook
+        Public ReadOnly Appearance As New AppearanceBase
+    End Class
+
+    ''' <summary>Holds the look of each date that was given one.</summary>
+    Public Class UltraCalendarLook
+        Private ReadOnly mDays As New Dictionary(Of Date, DayLook)
+
+        ''' <summary>The look of dt; a date with none gets a new one when create is True, else Nothing.</summary>
+        Public Function GetDayLook(ByVal dt As Date, ByVal create As Boolean) As DayLook
+            Dim look As DayLook = Nothing
+            If Not mDays.TryGetValue(dt.Date, look) AndAlso create Then
+                look = New DayLook
+                mDays(dt.Date) = look
+            End If
+            Return look
+        End Function
+    End Class
+
+    ''' <summary>Holds the active day.</summary>
     Public Class UltraCalendarInfo
         Public SelectTypeDay As SelectType
-        Public ReadOnly DayColors As New Dictionary(Of Date, Color)
-        Private mDate As Date = Date.Today
+        Private mDay As New Day(Date.Today)
         Public Event AfterActiveDayChanged As EventHandler
 
-        Public ReadOnly Property ActiveDay() As Day
-            Get
-                Return New Day(mDate)
-            End Get
-        End Property
+        Public Function GetDay(ByVal dt As Date, ByVal create As Boolean) As Day
+            Return New Day(dt.Date)
+        End Function
 
         ''' <summary>Setting it (even to the same date) raises AfterActiveDayChanged.</summary>
-        Public Property ActiveDate() As Date
+        Public Property ActiveDay() As Day
             Get
-                Return mDate
+                Return mDay
             End Get
-            Set(ByVal value As Date)
-                mDate = value.Date
+            Set(ByVal value As Day)
+                mDay = value
                 RaiseEvent AfterActiveDayChanged(Me, EventArgs.Empty)
             End Set
         End Property
@@ -82,14 +119,16 @@ Namespace Infragistics.Win.UltraWinSchedule
             End Get
         End Property
 
-        ''' <summary>The first day of each month on view.</summary>
-        Public Function VisibleMonths() As Date()
-            Dim a(Count - 1) As Date
-            For i As Integer = 0 To Count - 1
-                a(i) = mFirst.AddMonths(i)
-            Next
-            Return a
-        End Function
+        ''' <summary>The months on view.</summary>
+        Public ReadOnly Property VisibleMonths() As MonthViewMulti.VisibleMonth()
+            Get
+                Dim a(Count - 1) As MonthViewMulti.VisibleMonth
+                For i As Integer = 0 To Count - 1
+                    a(i) = New MonthViewMulti.VisibleMonth(New Month(mFirst.AddMonths(i)))
+                Next
+                Return a
+            End Get
+        End Property
 
         Public Sub ScrollMonths(ByVal n As Integer)
             mFirst = mFirst.AddMonths(n)
@@ -98,7 +137,7 @@ Namespace Infragistics.Win.UltraWinSchedule
         End Sub
 
         Private Sub ActiveChanged(ByVal sender As Object, ByVal e As EventArgs)
-            Dim n As Integer = (mInfo.ActiveDate.Year - mFirst.Year) * 12 + mInfo.ActiveDate.Month - mFirst.Month
+            Dim dt As Date = mInfo.ActiveDay.Date, n As Integer = (dt.Year - mFirst.Year) * 12 + dt.Month - mFirst.Month
             If n < 0 Then
                 ScrollMonths(n)
             ElseIf n >= Count Then
@@ -140,9 +179,10 @@ Namespace Infragistics.Win.UltraWinSchedule
                 For d As Integer = 1 To Date.DaysInMonth(m.Year, m.Month)
                     Dim dt As Date = m.AddDays(d - 1), p As Integer = o + d - 1
                     Dim r As Rectangle = Cell(i, 2 + p \ 7, wk + p Mod 7), b As Brush = SystemBrushes.WindowText
-                    If mInfo.DayColors.ContainsKey(dt) Then g.FillRectangle(New SolidBrush(mInfo.DayColors(dt)), r) : b = Brushes.White
+                    Dim look As DayLook = CalendarLook.GetDayLook(dt, False)
+                    If Not look Is Nothing AndAlso Not look.Appearance.BackColor.IsEmpty Then g.FillRectangle(New SolidBrush(look.Appearance.BackColor), r) : b = Brushes.White
                     g.DrawString(d.ToString, Font, b, r, sf)
-                    If dt = mInfo.ActiveDate Then g.DrawRectangle(New Pen(Color.Black, 2), Rectangle.Inflate(r, -1, -1))
+                    If dt = mInfo.ActiveDay.Date Then g.DrawRectangle(New Pen(Color.Black, 2), Rectangle.Inflate(r, -1, -1))
                     If wk = 1 And (d = 1 Or p Mod 7 = 0) Then g.DrawString(f.Calendar.GetWeekOfYear(dt, CalendarWeekRule.FirstFourDayWeek, f.FirstDayOfWeek).ToString, Font, SystemBrushes.GrayText, Cell(i, 2 + p \ 7, 0), sf)
                 Next
             Next
@@ -158,13 +198,24 @@ Namespace Infragistics.Win.UltraWinSchedule
                         Dim m As Date = mFirst.AddMonths(i), d As Integer = (r - 2) * 7 + c - wk - Offset(m) + 1
                         If r = 0 And c = 0 And i = 0 Then ScrollMonths(-1)
                         If r = 0 And c = 6 + wk And i = Count - 1 Then ScrollMonths(1)
-                        If r > 1 And c >= wk And d >= 1 And d <= Date.DaysInMonth(m.Year, m.Month) Then mInfo.ActiveDate = m.AddDays(d - 1)
+                        If r > 1 And c >= wk And d >= 1 And d <= Date.DaysInMonth(m.Year, m.Month) Then mInfo.ActiveDay = mInfo.GetDay(m.AddDays(d - 1), True)
                         Return
                     Next
                 Next
             Next
         End Sub
 
+    End Class
+
+End Namespace
+
+Namespace Infragistics.Win.UltraWinSchedule.MonthViewMulti
+
+    Public Class VisibleMonth
+        Public ReadOnly Month As Month
+        Public Sub New(ByVal m As Month)
+            Month = m
+        End Sub
     End Class
 
 End Namespace

@@ -74,6 +74,15 @@ Public MustInherit Class FormFiles
         c.GetType.GetMethod(m, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType}, Nothing).Invoke(c, {e})
     End Sub
 
+    ' The colour of a date's look in the month view, and the first day of each month on view.
+    Protected Shared Function DayColour(ByVal f As frmEortologio, ByVal d As Date) As Color
+        Return f.UltraCalendarLook1.GetDayLook(d, True).Appearance.BackColor
+    End Function
+
+    Protected Shared Function Months(ByVal f As frmEortologio) As Date()
+        Return f.UltraMonthViewMulti1.VisibleMonths.Select(Function(v) New Date(v.Month.Year.YearNumber, v.Month.MonthNumber, 1)).ToArray()
+    End Function
+
     Protected Shared Function M(ByVal key As String) As String
         Return String.Format(rm.GetString(key), vbCrLf)
     End Function
@@ -131,9 +140,9 @@ Public Class MainWindowTests
     <Fact>
     Public Sub ChoosingDayFillsBoxes()
         Dim f = Main()
-        f.UltraCalendarInfo1.ActiveDate = #8/15/2026#
+        f.UltraCalendarInfo1.ActiveDay = f.UltraCalendarInfo1.GetDay(#8/15/2026#, True)
         Assert.Equal({"Mary", "Dormition of the Theotokos", "Dormition of the Theotokos", "", ""}, Boxes(f).Where(Function(s, i) i <> 1 And i < 6))
-        Assert.Contains(#8/1/2026#, f.UltraMonthViewMulti1.VisibleMonths)
+        Assert.Contains(#8/1/2026#, Months(f))
         f.SetActiveDate(#4/12/2026#)
         Assert.Equal({"Easter", "0", #4/12/2026#.ToLongDateString}, {f.txtKinOnoma.Text, f.txtKinPasxa.Text, f.lblSelectedDate.Text})
     End Sub
@@ -142,7 +151,7 @@ Public Class MainWindowTests
     Public Sub PaintsDaysInSavedColours()
         PubSettings.Options.SetOption("ONOMASTIKES_COLOR", Color.Red.ToArgb.ToString)
         Dim f = Main()
-        Assert.Equal(Color.Red.ToArgb, f.UltraCalendarInfo1.DayColors(#4/23/2026#).ToArgb)
+        Assert.Equal(Color.Red.ToArgb, DayColour(f, #4/23/2026#).ToArgb)
         Assert.Equal(Color.Red.ToArgb, f.txtOnoOnoma.ForeColor.ToArgb)
     End Sub
 
@@ -188,16 +197,29 @@ Public Class MainWindowTests
         If enter Then Fire(f.txtSearch, "OnKeyPress", New KeyPressEventArgs(ChrW(13))) Else f.cmdSearch.PerformClick()
         Assert.Equal({"George"}, f.lstResults.Items.Cast(Of cEortesBase).Select(Function(o) o.Name))
         f.lstResults.SelectedIndex = 0
-        Assert.Equal({4, 23, "George"}, {f.UltraCalendarInfo1.ActiveDate.Month, f.UltraCalendarInfo1.ActiveDate.Day, f.txtOnoOnoma.Text})
+        Assert.Equal({4, 23, "George"}, {f.UltraCalendarInfo1.ActiveDay.Date.Month, f.UltraCalendarInfo1.ActiveDay.Date.Day, f.txtOnoOnoma.Text})
     End Sub
 
     <Fact>
     Public Sub ScrollingMonthsRepaints()
-        Dim f = Main(), v = f.UltraMonthViewMulti1, m0 = v.VisibleMonths
-        v.ScrollMonths(12)
-        Assert.Equal(m0.Select(Function(d) d.AddMonths(12)), v.VisibleMonths)
-        Assert.Equal(ONOM_COLOR, f.UltraCalendarInfo1.DayColors(#4/23/2027#))
-        Assert.All(f.UltraCalendarInfo1.DayColors.Keys, Sub(d) Assert.Contains(New Date(d.Year, d.Month, 1), v.VisibleMonths))
+        Dim f = Main(), m0 = Months(f)
+        f.UltraMonthViewMulti1.ScrollMonths(12)
+        Assert.Equal(m0.Select(Function(d) d.AddMonths(12)), Months(f))
+        Assert.Equal(ONOM_COLOR, DayColour(f, #4/23/2027#))
+    End Sub
+
+    <Fact>
+    Public Sub SaveColoursANewEntryAndUncoloursAnEmptiedOne()
+        Dim f = Main()
+        f.SetActiveDate(#4/22/2026#)
+        Assert.Equal(PAGO_COLOR, DayColour(f, #4/22/2026#))
+        f.txtPagOnoma.Text = ""
+        f.txtSimSimeiwsi.Text = "Note"
+        f.btnSave.PerformClick()
+        Assert.Equal(SIMEI_COLOR, DayColour(f, #4/22/2026#))
+        f.txtSimSimeiwsi.Text = ""
+        f.btnSave.PerformClick()
+        Assert.Equal(Color.Empty, DayColour(f, #4/22/2026#))
     End Sub
 
     <Fact>
@@ -293,7 +315,7 @@ Public Class OptionsTests
         Assert.True(f.btnSave.Enabled)
         f.btnSave.PerformClick()
         Assert.False(f.btnSave.Enabled)
-        Assert.Equal({Color.Red.ToArgb, Color.Red.ToArgb}, {ONOM_COLOR.ToArgb, f.CallerFrm.txtOnoOnoma.ForeColor.ToArgb})
+        Assert.Equal({Color.Red.ToArgb, Color.Red.ToArgb, Color.Red.ToArgb}, {ONOM_COLOR.ToArgb, f.CallerFrm.txtOnoOnoma.ForeColor.ToArgb, DayColour(f.CallerFrm, #4/23/2026#).ToArgb})
         Assert.Equal(Color.Red.ToArgb.ToString, NewSettings().Options.GetOption("ONOMASTIKES_COLOR", ""))
     End Sub
 
