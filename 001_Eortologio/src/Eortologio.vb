@@ -496,6 +496,7 @@ Public Class cEortiKiniti : Inherits cEortesBase
                 eorteshits(i).DatabaseFile = DatabaseFile
                 eorteshits(i).DBDataset = DBDataset
                 eorteshits(i).Name = dbrow.Name
+                eorteshits(i).Paragwga = dbrow.Paragwga
                 eorteshits(i).ApoPasxa = dbrow.ApoPasxa
                 eorteshits(i).Calendar = dbrow.Calendar
 

@@ -56,7 +56,7 @@ Public Class cSettingsDatabase
             DBDataset.ReadXml(DatabaseFile.FullName)
             Modified = False
         End If
-        If DBDataset.Database.Count <= 0 Then Return sDefault
+        If DBDataset.Database.Count <= 0 OrElse DBDataset.Database.Rows(0).Item(pKey(sKey)).ToString = "" Then Return sDefault
         Return DBDataset.Database.Rows(0).Item(pKey(sKey))
     End Function
 End Class

@@ -58,7 +58,7 @@ Public Class csettingsLanguages
             Me.DBDataset.ReadXml(Me.DatabaseFile.FullName)
             Me.Modified = False
         End If
-        If DBDataset.Languages.Count <= 0 Then Return sDefault
+        If DBDataset.Languages.Count <= 0 OrElse DBDataset.Languages.Rows(0).Item(pKey(sKey)).ToString = "" Then Return sDefault
         Return DBDataset.Languages.Rows(0).Item(pKey(sKey))
     End Function
 End Class

@@ -14,13 +14,13 @@ Public Class frmFirstRun
 
     Private Sub btnSelect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelect.Click
         Try
-            ' Must come before Close: the Closed handler quits the application unless this is
-            ' True.
-            Selected = True
             Call PubSettings.Languages.SetOption(csettingsLanguages.iKey.Active, DirectCast(cboLang.SelectedItem, cGeneralObject).Id)
             Call PubSettings.Database.SetOption(cSettingsDatabase.iKey.Active, DirectCast(cboData.SelectedItem, cGeneralObject).Id)
             ' Saved last, so a failure above leaves the first-run flag unchanged.
             Call PubSettings.Languages.SetOption(csettingsLanguages.iKey.FirstRun, "False")
+            ' Set only once the choices are saved, and before Close: the Closed handler quits the
+            ' application unless this is True.
+            Selected = True
             Me.Close()
         Catch ex As Exception
             Call PubErr.ShowBadError(ex, "")

@@ -99,7 +99,9 @@ Public Module modPub
         '        Load in the languages list
         sAvail = PubSettings.Languages.GetOption(cSettingsLanguages.iKey.Available, "").Split(CType(",", Char))
         sLangDesc = PubSettings.Languages.GetOption(cSettingsLanguages.iKey.Descripton, "").Split(CType("~", Char))
-        intActive = CType(PubSettings.Languages.GetOption(cSettingsLanguages.iKey.Active, ""), Int32)
+        intActive = CType(PubSettings.Languages.GetOption(cSettingsLanguages.iKey.Active, "-1"), Int32)
+        ' -1 (no language chosen) stands for the language that SetAppLanguage applied.
+        If intActive = -1 Then intActive = Array.IndexOf(sAvail, System.Threading.Thread.CurrentThread.CurrentUICulture.TwoLetterISOLanguageName)
         ' "~" separates one group of names per language and "#" separates the names inside a
         ' group. The active language's group supplies the display names, so it needs one name per
         ' code in Available.

@@ -115,6 +115,18 @@ Public Class SettingsRulesTests
     End Sub
 
     <Fact>
+    Public Sub KeyNeverSetOfExistingRowGivesDefault()
+        File.WriteAllText(pubSettingsFile.FullName, "<DSEortologio><Languages><Active>0</Active></Languages><Database><Active>1</Active></Database></DSEortologio>")
+        With NewSettings()
+            Assert.Equal({"True", "d"}, {.Languages.GetOption(LKey.FirstRun, "True"), .Database.GetOption(DKey.Descripton, "d")})
+        End With
+        With Empty()
+            .Languages.SetOption(LKey.Active, "0") : .Database.SetOption(DKey.Active, "1")
+            Assert.Equal({"True", "d"}, {.Languages.GetOption(LKey.FirstRun, "True"), .Database.GetOption(DKey.Descripton, "d")})
+        End With
+    End Sub
+
+    <Fact>
     Public Sub ApostropheKeyRoundTrips()
         With PubSettings.Options
             .SetOption("a'b", "1") : .SetOption("ab", "2") : .SetOption("a'b", "3")

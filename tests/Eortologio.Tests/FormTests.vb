@@ -319,6 +319,14 @@ Public Class OptionsTests
         Assert.Equal(Color.Red.ToArgb.ToString, NewSettings().Options.GetOption("ONOMASTIKES_COLOR", ""))
     End Sub
 
+    <Fact>
+    Public Sub NoLanguageChosenListsInAppliedLanguage()
+        PubSettings.Languages.SetOption(LKey.Active, "-1")
+        Threading.Thread.CurrentThread.CurrentCulture = New CultureInfo("el-GR")
+        Dim f = More()
+        Assert.Equal({"Ελληνικά", "Εορτολόγιο στα αγγλικά"}, {f.cboLanguage.Text, f.txtDataDesc.Text})
+    End Sub
+
     <Theory>
     <InlineData("0")>
     <InlineData("1")>
