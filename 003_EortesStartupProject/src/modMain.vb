@@ -84,7 +84,7 @@ Module modMain
         a.ReminderSet = False
         a.Start = New DateTime(Now.Year, Now.Month, Now.Day, 0, 0, 0)
         a.End = New DateTime(Now.Year, Now.Month, Now.Day, 23, 59, 59)
-        a.BusyStatus = 2            'FREE
+        a.BusyStatus = 0            'FREE
         a.Body = "bodyyy"
         a.Subject = "subject"
 
