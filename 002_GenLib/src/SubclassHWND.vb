@@ -12,7 +12,7 @@ Public Class SubclassHWND
 
             Dim scrVerScrollBar As System.Windows.Forms.ScrollBar
 
-            scrVerScrollBar = CType(m.GetLParam(scrVerScrollBar.GetType()), System.Windows.Forms.ScrollBar)
+            scrVerScrollBar = CType(m.GetLParam(GetType(System.Windows.Forms.ScrollBar)), System.Windows.Forms.ScrollBar)
             If Not scrVerScrollBar Is Nothing Then
                 System.Windows.Forms.MessageBox.Show(scrVerScrollBar.Maximum)
             End If

@@ -70,6 +70,8 @@ Public Module _Shared
         ' Filled first so any margin left around the child is white.
         objGraphics.FillRectangle(WhiteColor, ParentRectangle)
         objGraphics.DrawImage(Image, ChildRectangle)
+        WhiteColor.Dispose()
+        objGraphics.Dispose()
         Return MainImage
     End Function
 

@@ -47,6 +47,8 @@ Public Class cINI_XML
             End SyncLock
         Catch ex As Exception
             Return strDefaultValue
+        Finally
+            Interlocked.Exchange(Busy, False) 'we are not busy now
         End Try
     End Function
     Public Function GetTextBetween(ByVal strElement As String, ByVal strSubElement As String, ByVal strDefaultValue As String) As String
@@ -63,6 +65,8 @@ Public Class cINI_XML
             End SyncLock
         Catch ex As Exception
             Return strDefaultValue
+        Finally
+            Interlocked.Exchange(Busy, False) 'we are not busy now
         End Try
     End Function
     Public ReadOnly Property XMLDocFileName() As String
@@ -82,11 +86,13 @@ Public Class cINI_XML
         End Try
     End Function
     Public Sub Refresh()
-        'clear object and create new instance
-        XMLDoc = Nothing
-        XMLDoc = New System.Xml.XmlDocument
-        XMLDoc.XmlResolver = Nothing
-        XMLDoc.Load(strXMLDocFileName)
+        SyncLock Me
+            'clear object and create new instance
+            XMLDoc = Nothing
+            XMLDoc = New System.Xml.XmlDocument
+            XMLDoc.XmlResolver = Nothing
+            XMLDoc.Load(strXMLDocFileName)
+        End SyncLock
     End Sub
     Sub New(ByVal strFileName As String)
         Try
