@@ -1,9 +1,3 @@
-Imports GenLib.DateFunctions
-Imports GenLib.clsSimeiwseis
-Imports System.Runtime.Serialization.Formatters.Soap
-Imports GenLib.clsSimeiwsi
-Imports GenLib.modXml
-Imports GenLib.clsProfilEortwn
 Imports System.Data.Odbc
 
 Partial Public Class frmEortologio
