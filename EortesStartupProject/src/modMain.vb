@@ -24,12 +24,10 @@ Module modMain
             SetAppLanguage()
 
             CreateEortologioFile()
-            Dim X As New cEortesControler()
-            PubEortes = X
+            PubEortes = New cEortesControler()
             PubEortes.DatabaseFile = pubEortologioFile
 
             Dim Frm As New frmEortologio
-            PubEortes = X
             Frm.frmEortologioEventsDel = AddressOf frmEortologioEvents
             Frm.FillfrmEortologio(Now)
             Frm.StartPosition = FormStartPosition.CenterScreen

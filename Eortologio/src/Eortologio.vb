@@ -285,7 +285,6 @@ Public Class cEortiKiniti : Inherits cEortesBase
 
         Dim EasterOrthCommon, EasterCath, EasterOrthMallen As Date
         Dim eortedt As Date
-        Dim DateFilter As String = ""
 
 
         ' Easter is computed once per calendar for the requested year, before the loop, so
@@ -358,7 +357,6 @@ Public Class cEortiKiniti : Inherits cEortesBase
 
         Dim EasterOrthCommon, EasterCath, EasterOrthMallen As Date
         Dim eortedt As Date
-        Dim DateFilter As String = ""
 
 
         EasterOrthCommon = Calendars.EasterMallen(year, cCalendars.Calendar.Julian)

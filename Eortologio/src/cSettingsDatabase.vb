@@ -28,9 +28,6 @@ Public Class cSettingsDatabase
     End Property
 
     Public Sub SetOption(ByVal sKey As iKey, ByVal Value As String)
-        Dim sColumn As String
-        sColumn = pKey(sKey)
-
         Dim oRow As DSEortologio.DatabaseRow
         ' An empty table gets its single row here; later calls update row 0, so this method never
         ' adds a second row.
@@ -48,9 +45,6 @@ Public Class cSettingsDatabase
     End Sub
 
     Public Function GetOption(ByVal sKey As iKey, ByVal sDefault As String) As String
-        Dim sColumn As String
-        sColumn = pKey(sKey)
-
         If Modified Then
             ClearTableRows()
             DBDataset.ReadXml(DatabaseFile.FullName)

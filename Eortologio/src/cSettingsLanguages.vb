@@ -31,9 +31,6 @@ Public Class csettingsLanguages
     End Property
 
     Public Sub SetOption(ByVal sKey As iKey, ByVal Value As String)
-        Dim sColumn As String
-        sColumn = pKey(sKey)
-
         Dim oRow As DSEortologio.LanguagesRow
         ' An empty table gets its single row here; later calls update row 0, so this method never
         ' adds a second row.
@@ -51,8 +48,6 @@ Public Class csettingsLanguages
     End Sub
 
     Public Function GetOption(ByVal sKey As iKey, ByVal sDefault As String) As String
-        Dim sColumn As String
-        sColumn = pKey(sKey)
         If Modified Then
             ClearTableRows()
             Me.DBDataset.ReadXml(Me.DatabaseFile.FullName)

@@ -44,9 +44,6 @@ Partial Public Class frmMore
 
     Private Sub btnTransfer_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnTransfer.Click
 
-        Dim sErrNum As String
-        sErrNum = rm.GetString("")
-
         Try
 
             Dim iYesNo As DialogResult
@@ -70,10 +67,6 @@ Partial Public Class frmMore
         ' Fixed-date rows are all written into this single year, ten before the current one. Only
         ' the movable feasts use iFrom to iUntil.
         Dim iYear As Integer = Today.Year - 10
-        Dim ApStartDate As DateTime
-        Dim ApEndDate As DateTime
-        Dim ApSubject As String
-        Dim ApIndex As Integer
 
         Dim objOutlook As New cOutlook
 
@@ -86,8 +79,6 @@ Partial Public Class frmMore
             MessageBox.Show(rm.GetString("MSG_NOTHING_TO_ADD"), rm.GetString("MSG_NOTHING_TO_ADD_TITLE"), MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
         End If
-
-        ApStartDate = Now
 
         Try
             Application.DoEvents()

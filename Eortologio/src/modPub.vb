@@ -68,18 +68,12 @@ Public Module modPub
     End Function
 
     Public Function CreateEortologioFile() As System.IO.FileInfo
-        Dim AppDir As System.IO.DirectoryInfo
-
-        AppDir = New System.IO.DirectoryInfo(PubAppPath)
         ' This only sets the shared pubEortologioFile. Nothing is created on disk.
         pubEortologioFile = New System.IO.FileInfo(PubAppPath & "\" & GetEortologioFilename())
 
     End Function
 
     Public Function CreateSettingsFile() As System.IO.FileInfo
-        Dim AppDir As System.IO.DirectoryInfo
-
-        AppDir = New System.IO.DirectoryInfo(PubAppPath)
         pubSettingsFile = New System.IO.FileInfo(PubAppPath & "\Settings.xml")
 
     End Function

@@ -12,7 +12,7 @@ Public Class cOutlook
         Dim objCalendarfolder As Object
         Dim objNamespace As Object
         Dim objeventfolder As Object
-        Dim i, iCount, percent As Integer
+        Dim i, iCount As Integer
         Dim ok As Boolean
         Dim dateStart, dateEnd As Date
         'Calendar Folder 

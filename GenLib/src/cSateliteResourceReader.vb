@@ -10,8 +10,7 @@ Public Class cSateliteResourceReader
     ''' before GetString. Key lookups ignore case.
     ''' </summary>
     Public Sub InitializeResources(ByVal ResXFile As String, ByVal _Assembly As Assembly)
-        Dim _assem As Assembly = _Assembly
-        _ResourceManager = New ResourceManager(ResXFile, _assem)
+        _ResourceManager = New ResourceManager(ResXFile, _Assembly)
         _ResourceManager.IgnoreCase = True
     End Sub
 

@@ -17,7 +17,6 @@ Public Class cWinForms
     ''' </summary>
     Public Sub LoadFormPosition(ByVal frm As Windows.Forms.Form)
         SyncLock Me
-            Dim FrmName As String = frm.Name
             ' Geometry is applied only when all four values are stored. Otherwise the form keeps
             ' its current bounds.
             If oXML.GetSetting(frm.Name, "Position", "Left", "") = "" Or _
@@ -43,7 +42,6 @@ Public Class cWinForms
     ''' </summary>
     Public Sub LoadFormPositionOnly(ByVal frm As Windows.Forms.Form)
         SyncLock Me
-            Dim FrmName As String = frm.Name
             If oXML.GetSetting(frm.Name, "Position", "Left", "") = "" Or _
             oXML.GetSetting(frm.Name, "Position", "Top", "") = "" Then
 
@@ -58,7 +56,6 @@ Public Class cWinForms
     End Sub
     Public Sub LoadFormPositionWnd(ByVal frm As Windows.Forms.Form)
         SyncLock Me
-            Dim FrmName As String = frm.Name
             If oXML.GetSetting(frm.Name, "Position", "Left", "") = "" Or _
             oXML.GetSetting(frm.Name, "Position", "Top", "") = "" Or _
             oXML.GetSetting(frm.Name, "Position", "Width", "") = "" Or _
