@@ -37,7 +37,7 @@ Public Module modPub
             End If
         Else
             '        User selected langauge
-            sAvail = PubSettings.Languages.GetOption(cSettingsLanguages.iKey.Available, "el").Split(CType(",", Char))
+            sAvail = PubSettings.Languages.GetOption(cSettingsLanguages.iKey.Available, "el").Split(","c)
             ' Active is a zero-based index into the comma-separated Available list. With "el,en"
             ' and Active 1, "en" is picked, and any code but "el" falls back to en-US.
             iActive = CType(PubSettings.Languages.GetOption(cSettingsLanguages.iKey.Active, "0"), Int32)
@@ -61,7 +61,7 @@ Public Module modPub
         With PubSettings.Database
             ' Same scheme as languages: "a.xml,b.xml" with Active 1 gives "b.xml", relative to
             ' PubAppPath.
-            sFile = .GetOption(cSettingsDatabase.iKey.Filename, "").Split(CType(",", Char))(CType(.GetOption(cSettingsDatabase.iKey.Active, "0"), Int32))
+            sFile = .GetOption(cSettingsDatabase.iKey.Filename, "").Split(","c)(CType(.GetOption(cSettingsDatabase.iKey.Active, "0"), Int32))
         End With
 
         Return sFile
@@ -91,34 +91,34 @@ Public Module modPub
 
         cboLang.Items.Clear()
         '        Load in the languages list
-        sAvail = PubSettings.Languages.GetOption(cSettingsLanguages.iKey.Available, "").Split(CType(",", Char))
-        sLangDesc = PubSettings.Languages.GetOption(cSettingsLanguages.iKey.Descripton, "").Split(CType("~", Char))
+        sAvail = PubSettings.Languages.GetOption(cSettingsLanguages.iKey.Available, "").Split(","c)
+        sLangDesc = PubSettings.Languages.GetOption(cSettingsLanguages.iKey.Descripton, "").Split("~"c)
         intActive = CType(PubSettings.Languages.GetOption(cSettingsLanguages.iKey.Active, "-1"), Int32)
         ' -1 (no language chosen) stands for the language that SetAppLanguage applied.
         If intActive = -1 Then intActive = Array.IndexOf(sAvail, System.Threading.Thread.CurrentThread.CurrentUICulture.TwoLetterISOLanguageName)
         ' "~" separates one group of names per language and "#" separates the names inside a
         ' group. The active language's group supplies the display names, so it needs one name per
         ' code in Available.
-        sLang = sLangDesc(intActive).Split(CType("#", Char))
+        sLang = sLangDesc(intActive).Split("#"c)
         For Each s As String In sAvail
             ' The key is the zero-based position, matching the stored Active index.
             oItemData = New GenLib.cGeneralObject(iLang.ToString(), sLang(iLang))
             cboLang.Items.Add(oItemData)
             '            If this is the active language then make it the selected item
-            If CBool(intActive = iLang) Then cboLang.SelectedItem = oItemData
+            If intActive = iLang Then cboLang.SelectedItem = oItemData
             iLang += 1
         Next
 
         cboData.Items.Clear()
         '        Load in the dbs list
-        sData = PubSettings.Database.GetOption(cSettingsDatabase.iKey.Filename, "").Split(CType(",", Char))
-        sDataDesc = PubSettings.Database.GetOption(cSettingsDatabase.iKey.Descripton, "").Split(CType("~", Char))
+        sData = PubSettings.Database.GetOption(cSettingsDatabase.iKey.Filename, "").Split(","c)
+        sDataDesc = PubSettings.Database.GetOption(cSettingsDatabase.iKey.Descripton, "").Split("~"c)
         intDataActive = CType(PubSettings.Database.GetOption(cSettingsDatabase.iKey.Active, ""), Int32)
-        sDataName = sDataDesc(intActive).Split(CType("#", Char))
+        sDataName = sDataDesc(intActive).Split("#"c)
         For Each s As String In sData
             oItemData = New GenLib.cGeneralObject(iData.ToString(), sData(iData), sDataName(iData))
             cboData.Items.Add(oItemData)
-            If CBool(intDataActive = iData) Then cboData.SelectedItem = oItemData
+            If intDataActive = iData Then cboData.SelectedItem = oItemData
             iData += 1
         Next
     End Sub
