@@ -283,15 +283,15 @@ Public Class cEortiKiniti : Inherits cEortesBase
         Dim eorteshits() As cEortiKiniti
         Dim dbrow As DSEortologio.KinitesRow
 
-        Dim EasterOrthCommon, EasterCath, EasterOrthMallen As Date
+        Dim EasterJulian, EasterWestern, EasterOrthodox As Date
         Dim eortedt As Date
 
 
         ' Easter is computed once per calendar for the requested year, before the loop, so
         ' each row only adds its ApoPasxa offset.
-        EasterOrthCommon = Calendars.EasterMallen(dt.Year, cCalendars.Calendar.Julian)
-        EasterCath = Calendars.EasterMallen(dt.Year, cCalendars.Calendar.Western)
-        EasterOrthMallen = Calendars.EasterMallen(dt.Year, cCalendars.Calendar.Orthodox)
+        EasterJulian = Calendars.EasterMallen(dt.Year, cCalendars.Calendar.Julian)
+        EasterWestern = Calendars.EasterMallen(dt.Year, cCalendars.Calendar.Western)
+        EasterOrthodox = Calendars.EasterMallen(dt.Year, cCalendars.Calendar.Orthodox)
 
         ReDim eorteshits(2)
 
@@ -302,11 +302,11 @@ Public Class cEortiKiniti : Inherits cEortesBase
             ' land on different dates for different calendars in the same year.
             Select Case dbrow.Calendar
                 Case Calendar.Julian
-                    eortedt = EasterOrthCommon.AddDays(dbrow.ApoPasxa)
+                    eortedt = EasterJulian.AddDays(dbrow.ApoPasxa)
                 Case Calendar.Western
-                    eortedt = EasterCath.AddDays(dbrow.ApoPasxa)
+                    eortedt = EasterWestern.AddDays(dbrow.ApoPasxa)
                 Case Calendar.Orthodox
-                    eortedt = EasterOrthMallen.AddDays(dbrow.ApoPasxa)
+                    eortedt = EasterOrthodox.AddDays(dbrow.ApoPasxa)
             End Select
 
             ' Only the date parts are compared, so any time of day in dt is ignored.
@@ -355,13 +355,13 @@ Public Class cEortiKiniti : Inherits cEortesBase
         Dim eorteshits() As cEortiKiniti
         Dim dbrow As DSEortologio.KinitesRow
 
-        Dim EasterOrthCommon, EasterCath, EasterOrthMallen As Date
+        Dim EasterJulian, EasterWestern, EasterOrthodox As Date
         Dim eortedt As Date
 
 
-        EasterOrthCommon = Calendars.EasterMallen(year, cCalendars.Calendar.Julian)
-        EasterCath = Calendars.EasterMallen(year, cCalendars.Calendar.Western)
-        EasterOrthMallen = Calendars.EasterMallen(year, cCalendars.Calendar.Orthodox)
+        EasterJulian = Calendars.EasterMallen(year, cCalendars.Calendar.Julian)
+        EasterWestern = Calendars.EasterMallen(year, cCalendars.Calendar.Western)
+        EasterOrthodox = Calendars.EasterMallen(year, cCalendars.Calendar.Orthodox)
 
         ' Sized to the row count, because every row yields exactly one entry.
         ReDim eorteshits(DBDataset.Kinites.Rows.Count - 1)
@@ -371,11 +371,11 @@ Public Class cEortiKiniti : Inherits cEortesBase
 
             Select Case dbrow.Calendar
                 Case Calendar.Julian
-                    eortedt = EasterOrthCommon.AddDays(dbrow.ApoPasxa)
+                    eortedt = EasterJulian.AddDays(dbrow.ApoPasxa)
                 Case Calendar.Western
-                    eortedt = EasterCath.AddDays(dbrow.ApoPasxa)
+                    eortedt = EasterWestern.AddDays(dbrow.ApoPasxa)
                 Case Calendar.Orthodox
-                    eortedt = EasterOrthMallen.AddDays(dbrow.ApoPasxa)
+                    eortedt = EasterOrthodox.AddDays(dbrow.ApoPasxa)
             End Select
 
             eorteshits(c) = New cEortiKiniti
@@ -418,7 +418,7 @@ Public Class cEortiKiniti : Inherits cEortesBase
         DaysMonth = System.DateTime.DaysInMonth(Year, Month)
         Dim dbrow As DSEortologio.KinitesRow
 
-        Dim EasterOrthCommon, EasterCath, EasterOrthMallen As Date
+        Dim EasterJulian, EasterWestern, EasterOrthodox As Date
         Dim eortedt As Date
 
         MonthStart = New Date(Year, Month, 1)
@@ -426,19 +426,19 @@ Public Class cEortiKiniti : Inherits cEortesBase
         ' last day is still included.
         Dim MonthEnd As New Date(Year, Month, DaysMonth)
 
-        EasterOrthCommon = Calendars.EasterMallen(Year, cCalendars.Calendar.Julian)
-        EasterCath = Calendars.EasterMallen(Year, cCalendars.Calendar.Western)
-        EasterOrthMallen = Calendars.EasterMallen(Year, cCalendars.Calendar.Orthodox)
+        EasterJulian = Calendars.EasterMallen(Year, cCalendars.Calendar.Julian)
+        EasterWestern = Calendars.EasterMallen(Year, cCalendars.Calendar.Western)
+        EasterOrthodox = Calendars.EasterMallen(Year, cCalendars.Calendar.Orthodox)
 
         For Each dbrow In DBDataset.Kinites
 
             Select Case dbrow.Calendar
                 Case Calendar.Julian
-                    eortedt = EasterOrthCommon.AddDays(dbrow.ApoPasxa)
+                    eortedt = EasterJulian.AddDays(dbrow.ApoPasxa)
                 Case Calendar.Western
-                    eortedt = EasterCath.AddDays(dbrow.ApoPasxa)
+                    eortedt = EasterWestern.AddDays(dbrow.ApoPasxa)
                 Case Calendar.Orthodox
-                    eortedt = EasterOrthMallen.AddDays(dbrow.ApoPasxa)
+                    eortedt = EasterOrthodox.AddDays(dbrow.ApoPasxa)
             End Select
 
             If eortedt >= MonthStart And eortedt <= MonthEnd Then
