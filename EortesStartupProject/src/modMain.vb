@@ -77,22 +77,22 @@ Module modMain
         'http://www.codeproject.com/KB/office/autom_outlook_public_calen.aspx
         Dim outobj As Object = CreateObject("Outlook.Application", "")
 
-        Dim a As Object = outobj.CreateItem(1)
-        a.AllDayEvent = True
-        a.ReminderSet = False
-        a.Start = New DateTime(Now.Year, Now.Month, Now.Day, 0, 0, 0)
-        a.End = New DateTime(Now.Year, Now.Month, Now.Day, 23, 59, 59)
-        a.BusyStatus = 0            'FREE
-        a.Body = "bodyyy"
-        a.Subject = "subject"
+        Dim objAppointment As Object = outobj.CreateItem(1)
+        objAppointment.AllDayEvent = True
+        objAppointment.ReminderSet = False
+        objAppointment.Start = New DateTime(Now.Year, Now.Month, Now.Day, 0, 0, 0)
+        objAppointment.End = New DateTime(Now.Year, Now.Month, Now.Day, 23, 59, 59)
+        objAppointment.BusyStatus = 0            'FREE
+        objAppointment.Body = "bodyyy"
+        objAppointment.Subject = "subject"
 
-        Dim b As Object = a.GetRecurrencePattern
+        Dim objRecurrenceinfo As Object = objAppointment.GetRecurrencePattern
         ' 5 is a yearly recurrence in Outlook.
-        b.RecurrenceType = 5
+        objRecurrenceinfo.RecurrenceType = 5
 
-        a.AllDayEvent = True
+        objAppointment.AllDayEvent = True
 
-        a.Save()
+        objAppointment.Save()
     End Sub
 
     Private Sub FirstRun()
