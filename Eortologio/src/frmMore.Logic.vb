@@ -60,7 +60,7 @@ Partial Public Class frmMore
 
     End Sub
 
-    Private Sub TransferToOutlook(ByVal Onomastikes As Boolean, ByVal Thriskeftikes As Boolean, ByVal Ethnikes As Boolean, ByVal Pagosmies As Boolean, ByVal Simeioseis As Boolean, ByVal Kinites As Boolean, ByVal iFrom As Integer, ByVal iUntil As Integer)
+    Private Sub TransferToOutlook(ByVal Onomastikes As Boolean, ByVal Thriskeftikes As Boolean, ByVal Ethnikes As Boolean, ByVal Pagosmies As Boolean, ByVal Simeiwseis As Boolean, ByVal Kinites As Boolean, ByVal iFrom As Integer, ByVal iUntil As Integer)
 
         Dim Today As DateTime = Now
 
@@ -75,7 +75,7 @@ Partial Public Class frmMore
         Dim sMsg As String
         Dim sTitle As String
 
-        If Onomastikes = False And Thriskeftikes = False And Ethnikes = False And Pagosmies = False And Kinites = False And Simeioseis = False Then
+        If Onomastikes = False And Thriskeftikes = False And Ethnikes = False And Pagosmies = False And Kinites = False And Simeiwseis = False Then
             MessageBox.Show(rm.GetString("MSG_NOTHING_TO_ADD"), rm.GetString("MSG_NOTHING_TO_ADD_TITLE"), MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
         End If
@@ -93,7 +93,7 @@ Partial Public Class frmMore
             If Thriskeftikes Then Total = Total + PubEortes.Onomastiki.DBDataset.Thriskeftikes.Count
             If Ethnikes Then Total = Total + PubEortes.Onomastiki.DBDataset.Ethnikes.Count
             If Pagosmies Then Total = Total + PubEortes.Onomastiki.DBDataset.Pagosmies.Count
-            If Simeioseis Then Total = Total + PubEortes.Onomastiki.DBDataset.Simeiwseis.Count
+            If Simeiwseis Then Total = Total + PubEortes.Onomastiki.DBDataset.Simeiwseis.Count
             ' Movable feasts are counted once per year in the inclusive range, e.g. 2023 to 2025
             ' adds Count * 3. The other sets are written once, so they are counted once.
             If Kinites Then Total = Total + PubEortes.Onomastiki.DBDataset.Kinites.Count * (iUntil - iFrom + 1)
@@ -146,7 +146,7 @@ Partial Public Class frmMore
             End If
 
             'LOOP TO THE SIMEIWSEIS
-            If Simeioseis Then
+            If Simeiwseis Then
                 For Each Row As DSEortologio.SimeiwseisRow In PubEortes.Onomastiki.DBDataset.Simeiwseis
                     ProgressBar1.Value = Current
                     Percent(Total, Current)

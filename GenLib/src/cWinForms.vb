@@ -10,7 +10,7 @@ Public Class cWinForms
 
     Public oXML As cINI_XML
 
-    Private Delegate Sub SaveFrmPos(ByVal Top As Integer, ByVal Left As Integer, ByVal Widht As Integer, ByVal Height As Integer, ByVal WindowState As Windows.Forms.FormWindowState, ByVal FrmName As String)
+    Private Delegate Sub SaveFrmPos(ByVal Top As Integer, ByVal Left As Integer, ByVal Width As Integer, ByVal Height As Integer, ByVal WindowState As Windows.Forms.FormWindowState, ByVal FrmName As String)
 
     ''' <summary>
     ''' Buat loading setting
