@@ -34,12 +34,12 @@ Public Class cDateFuncs
         If hours > 0 Then Milliseconds -= 3600L * hours
         Dim minutes As Integer = Milliseconds \ 60
         Dim secs As Integer = Milliseconds Mod 60
-        Dim Result(4) As Integer
-        Result(0) = msecs
-        Result(1) = secs
-        Result(2) = minutes
-        Result(3) = hours
-        Result(4) = days
+        Dim Result(TimeIndex.Days) As Integer
+        Result(TimeIndex.Milliseconds) = msecs
+        Result(TimeIndex.Seconds) = secs
+        Result(TimeIndex.Minutes) = minutes
+        Result(TimeIndex.Hours) = hours
+        Result(TimeIndex.Days) = days
 
         Return Result
     End Function
