@@ -50,7 +50,6 @@ Module modMain
     Private Sub GetApplicationPath()
 
         Dim CompleteFile As String
-        Dim APath As String
         Dim LastSlash As Integer
 
         CompleteFile = System.Reflection.Assembly.GetExecutingAssembly.Location
@@ -58,9 +57,7 @@ Module modMain
         ' "C:\Apps\Eortes.exe" gives "C:\Apps" and "/opt/Apps/Eortes.exe" (Mono) "/opt/Apps", with no
         ' trailing separator.
         LastSlash = CompleteFile.LastIndexOfAny(New Char() {"\"c, "/"c})
-        APath = CompleteFile.Substring(0, LastSlash)
-
-        pubAppPath = APath
+        pubAppPath = CompleteFile.Substring(0, LastSlash)
     End Sub
 
     Public Sub frmEortologioEvents(ByVal frmEortologio As frmEortologio, ByVal frmEvent As Integer)

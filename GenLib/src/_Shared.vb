@@ -6,12 +6,10 @@ Public Module _Shared
     ''' CDate parses with the current culture; the result is month/day/year without zero padding.
     ''' </summary>
     Public Function GetAmericanDate(ByVal strDate As String) As String
-        Dim ReturnDate As String
         Dim dat As Date
         dat = CDate(strDate)
 
-        ReturnDate = dat.Month & Slash & dat.Day & Slash & dat.Year
-        Return ReturnDate
+        Return dat.Month & Slash & dat.Day & Slash & dat.Year
     End Function
 
     Public Function GetScaledRectangle(ByVal SourceRectangle As Rectangle, ByVal DestinationRectangle As Rectangle) As Rectangle

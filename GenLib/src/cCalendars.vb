@@ -89,8 +89,7 @@ Public Class cCalendars
             easter_month = 3
         End If
 
-        Dim result As New Date(y, easter_month, easter_day)
-        Return result
+        Return New Date(y, easter_month, easter_day)
     End Function
 
 End Class

@@ -15,13 +15,11 @@ Public Class cDateFuncs
     End Function
 
     Public Function MaxDate(ByVal inputDate As Date) As Date
-        Dim Result As New Date(inputDate.Year, inputDate.Month, inputDate.Day, 23, 59, 59)
-        Return Result
+        Return New Date(inputDate.Year, inputDate.Month, inputDate.Day, 23, 59, 59)
     End Function
 
     Public Function MinDate(ByVal inputDate As Date) As Date
-        Dim Result As New Date(inputDate.Year, inputDate.Month, inputDate.Day, 0, 0, 0)
-        Return Result
+        Return New Date(inputDate.Year, inputDate.Month, inputDate.Day, 0, 0, 0)
     End Function
 
     Public Function GetDaysHrMinSecMill(ByVal Milliseconds As Long) As Integer()

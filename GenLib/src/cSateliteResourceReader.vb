@@ -15,10 +15,8 @@ Public Class cSateliteResourceReader
     End Sub
 
     Public Function GetString(ByVal key As String) As String
-        Dim strVal As String
         ' Uses the current UI culture, and an absent key gives Nothing.
-        strVal = _ResourceManager.GetString(key)
-        Return strVal
+        Return _ResourceManager.GetString(key)
     End Function
 
 End Class
