@@ -100,15 +100,15 @@ Public Class cEortiPagosmia
         Dim oDV As New DataView(Me.DBDataset.Pagosmies)
         oDV.RowFilter = "Month=" & Month
 
-        Dim oRowsCount As Integer = oDV.Count
+        Dim iRowsCount As Integer = oDV.Count
         ' With no rows for the month the array is never sized and Nothing is returned; otherwise
         ' one day per row, e.g. 3 rows fill indexes 0 to 2.
-        If oRowsCount > 0 Then
-            oRowsCount -= 1
-            ReDim Preserve aEortes(oRowsCount)
+        If iRowsCount > 0 Then
+            iRowsCount -= 1
+            ReDim Preserve aEortes(iRowsCount)
             Dim i As Integer
             'diavasma  dedomenon
-            For i = 0 To oRowsCount
+            For i = 0 To iRowsCount
                 aEortes(i) = CType(oDV(i).Row, DSEortologio.PagosmiesRow).Day
             Next
         End If
@@ -133,13 +133,13 @@ Public Class cEortiPagosmia
         Dim Matched As Boolean
         Dim Counter As Integer
         Dim Row As DSEortologio.PagosmiesRow
-        Dim temp As String
+        Dim EName As String
 
         For Each Row In Me.DBDataset.Pagosmies
-            temp = Ellinika.RemoveTono(Row.Name).ToLower
-            If temp.ToLower = Name Then
+            EName = Ellinika.RemoveTono(Row.Name).ToLower
+            If EName.ToLower = Name Then
                 Matched = True
-            ElseIf temp.ToLower.IndexOf(Name) > -1 Then
+            ElseIf EName.ToLower.IndexOf(Name) > -1 Then
                 Matched = True
             Else
                 Matched = False

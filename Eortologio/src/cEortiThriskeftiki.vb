@@ -133,13 +133,13 @@ Public Class cEortiThriskeftiki
         Dim Matched As Boolean
         Dim Counter As Integer
         Dim Row As DSEortologio.ThriskeftikesRow
-        Dim temp As String
+        Dim EName As String
 
         For Each Row In Me.DBDataset.Thriskeftikes
-            temp = Ellinika.RemoveTono(Row.Name).ToLower
-            If temp = Name Then
+            EName = Ellinika.RemoveTono(Row.Name).ToLower
+            If EName = Name Then
                 Matched = True
-            ElseIf temp.IndexOf(Name) > -1 Then
+            ElseIf EName.IndexOf(Name) > -1 Then
                 Matched = True
             Else
                 Matched = False

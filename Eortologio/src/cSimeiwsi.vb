@@ -100,15 +100,15 @@ Public Class cSimeiwsi
 
         Dim oDV As New DataView(Me.DBDataset.Simeiwseis)
         oDV.RowFilter = "Month=" & Month
-        Dim oRowsCount As Integer = oDV.Count
+        Dim iRowsCount As Integer = oDV.Count
         ' With no rows for the month the array is never sized and Nothing is returned; otherwise
         ' one day per row, e.g. 3 rows fill indexes 0 to 2.
-        If oRowsCount > 0 Then
-            oRowsCount -= 1
-            ReDim Preserve aEortes(oRowsCount)
+        If iRowsCount > 0 Then
+            iRowsCount -= 1
+            ReDim Preserve aEortes(iRowsCount)
             Dim i As Integer
             'diavasma  dedomenon
-            For i = 0 To oRowsCount
+            For i = 0 To iRowsCount
                 aEortes(i) = CType(oDV(i).Row, DSEortologio.SimeiwseisRow).Day
             Next
         End If
@@ -133,12 +133,12 @@ Public Class cSimeiwsi
         Dim Counter As Integer
         Dim Matched As Boolean
         Dim Row As DSEortologio.SimeiwseisRow
-        Dim temp As String
+        Dim EName As String
         For Each Row In Me.DBDataset.Simeiwseis
-            temp = Ellinika.RemoveTono(Row.Name).ToLower
-            If temp = Name Then
+            EName = Ellinika.RemoveTono(Row.Name).ToLower
+            If EName = Name Then
                 Matched = True
-            ElseIf temp.IndexOf(Name) > -1 Then
+            ElseIf EName.IndexOf(Name) > -1 Then
                 Matched = True
             Else
                 Matched = False
